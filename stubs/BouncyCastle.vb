@@ -1,0 +1,67 @@
+' Stand-in for the parts of BouncyCastle that the served BouncyCastle 1.8.1 keeps Friend or names
+' otherwise: CmsSignedHelper (Friend there), SignerInformation.DerDecode (Private there) and
+' X509Name.GetValues (GetValueList there). Only the members this program calls; the work is handed
+' on to BouncyCastle's public DigestUtilities, SignerUtilities, DigestInfo and GetValueList.
+Imports System.Runtime.CompilerServices
+Imports Org.BouncyCastle.Asn1
+Imports Org.BouncyCastle.Security
+
+Namespace Global.Org.BouncyCastle.Cms
+
+    Public Class CmsSignedHelper
+
+        ' "SHA-256" becomes "SHA256", the name that GetDigestInstance and GetSignatureInstance take.
+        Public Function GetDigestAlgName(ByVal digestAlgOid As String) As String
+            Dim name As String = DigestUtilities.GetAlgorithmName(New DerObjectIdentifier(digestAlgOid))
+            Return If(name Is Nothing, digestAlgOid, name.Replace("-", ""))
+        End Function
+
+        ' Key OIDs name the algorithm; signature OIDs ("SHA-256withRSA") give the part after "with".
+        Public Function GetEncryptionAlgName(ByVal encryptionAlgOid As String) As String
+            Select Case encryptionAlgOid
+                Case "1.2.840.113549.1.1.1" : Return "RSA"
+                Case "1.2.840.10040.4.1" : Return "DSA"
+                Case "1.2.840.10045.2.1" : Return "ECDSA"
+            End Select
+            Dim name As String = SignerUtilities.GetEncodingName(New DerObjectIdentifier(encryptionAlgOid))
+            Return If(name Is Nothing, encryptionAlgOid, name.Substring(name.IndexOf("with") + 4))
+        End Function
+
+        Public Function GetSignatureInstance(ByVal algorithm As String) As Crypto.ISigner
+            Return SignerUtilities.GetSigner(algorithm)
+        End Function
+
+        Public Function GetDigestInstance(ByVal algorithm As String) As Crypto.IDigest
+            Return DigestUtilities.GetDigest(algorithm)
+        End Function
+
+    End Class
+
+    Public Module SignerInformationExtensions
+
+        <Extension()>
+        Public Function DerDecode(ByVal signer As SignerInformation, ByVal encoding As Byte()) As Asn1.X509.DigestInfo
+            Return Asn1.X509.DigestInfo.GetInstance(Asn1Object.FromByteArray(encoding))
+        End Function
+
+    End Module
+
+End Namespace
+
+Namespace Global.Org.BouncyCastle.Asn1.X509
+
+    Public Module X509NameExtensions
+
+        <Extension()>
+        Public Function GetValues(ByVal name As X509Name) As IList
+            Return name.GetValueList()
+        End Function
+
+        <Extension()>
+        Public Function GetValues(ByVal name As X509Name, ByVal oid As DerObjectIdentifier) As IList
+            Return name.GetValueList(oid)
+        End Function
+
+    End Module
+
+End Namespace
