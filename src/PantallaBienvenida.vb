@@ -4,7 +4,7 @@ Public NotInheritable Class PantallaBienvenida
     Private WithEvents Timer1 As New System.Windows.Forms.Timer
     ' Buscamos una explicacion sobre la aplicacion
     Dim MainForm As Global.MelteDex.MainForm = _
-        New Global.MelteDex.MainForm()
+        My.Forms.MainForm
     Dim Dialog As Global.MelteDex.Dialog1 = _
         New Global.MelteDex.Dialog1()
     Dim variable As Boolean = True

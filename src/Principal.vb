@@ -17,7 +17,7 @@ Public Module Principal
     End Sub
     ' Procedimiento llamado al cerrarse la aplicación
     Public Sub CerrarAplicacion()
-        System.Windows.Forms.Application.Exit()
+        End
     End Sub
 End Module
 Public Class Seguridad

@@ -54,3 +54,45 @@ Public Module Ayudante
     End Sub
 
 End Module
+
+' MelteDex.exe started as a user starts it, in a HOME of its own, driven with xdotool on the
+' test's display.
+Public Class Programa
+
+    Public Proceso As Process
+
+    Public Sub New()
+        Dim inicio As New ProcessStartInfo("mono", """" & GetType(MainForm).Assembly.Location & """") With {.UseShellExecute = False}
+        inicio.EnvironmentVariables("HOME") = Path.Combine(Entorno.Carpeta, Guid.NewGuid.ToString("N"))
+        Proceso = Process.Start(inicio)
+    End Sub
+
+    Public Sub New(ByVal anterior As Programa)
+        Dim inicio As New ProcessStartInfo("mono", """" & GetType(MainForm).Assembly.Location & """") With {.UseShellExecute = False}
+        inicio.EnvironmentVariables("HOME") = anterior.Proceso.StartInfo.EnvironmentVariables("HOME")
+        Proceso = Process.Start(inicio)
+    End Sub
+
+    Public Shared Function Xdotool(ByVal argumentos As String) As String
+        Dim inicio As New ProcessStartInfo("timeout", "20 xdotool " & argumentos) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using orden As Process = Process.Start(inicio)
+            Dim salida As String = orden.StandardOutput.ReadToEnd()
+            orden.WaitForExit()
+            Return salida.Trim()
+        End Using
+    End Function
+
+    ' The id of the visible window with this title, waiting for it when esperar is set.
+    Public Function Ventana(ByVal titulo As String, Optional ByVal esperar As Boolean = True) As String
+        Return Xdotool(If(esperar, "search --sync", "search") & " --onlyvisible --pid " & Proceso.Id & " --name ""^" & titulo & "$""")
+    End Function
+
+    ' Archivo → Salir in the main window, and the process has ended without a fault.
+    Public Sub Salir()
+        Dim principal As String = Ventana("Verificador Melrotor para Firma")
+        Xdotool("mousemove --window " & principal & " 50 12 click 1 sleep 1 mousemove --window " & principal & " 70 57 click 1")
+        Assert.IsTrue(Proceso.WaitForExit(10000), "el proceso no terminó")
+        Assert.AreEqual(0, Proceso.ExitCode)
+    End Sub
+
+End Class

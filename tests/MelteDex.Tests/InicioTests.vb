@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports MelteDex.My
 
-' Jobs 1 to 4: the start, the welcome pages and their setting.
+' Jobs 1 to 4 and 14: the start, the welcome pages, their setting and the quit.
 Public Class InicioTests
 
     <Test()>
@@ -16,6 +16,55 @@ Public Class InicioTests
         For Each opcion As ToolStripMenuItem In {Forms.MainForm.SalirToolStripMenuItem, Forms.MainForm.SalirToolStripMenuItem4, Forms.MainForm.AyudaToolStripMenuItem13}
             Assert.IsNotNull(opcion.Image, opcion.Name)
         Next
+    End Sub
+
+    <Test()>
+    Public Sub Inicio_CincoPaginasDeBienvenidaLlevanALaVentanaPrincipalYSalirTermina()
+        Dim programa As New Programa()
+        Assert.IsNotEmpty(programa.Ventana("Bienvenido"))
+        Programa.Xdotool("key Return sleep 0.3 key Return sleep 0.3 key Return sleep 0.3 key Return sleep 1")
+        Assert.IsNotEmpty(programa.Ventana("Bienvenido", False))
+        Assert.IsEmpty(programa.Ventana("Verificador Melrotor para Firma", False))
+
+        Programa.Xdotool("key Return")
+        programa.Salir()
+    End Sub
+
+    <Test()>
+    Public Sub NoVolverAMostrar_ElSiguienteInicioVaDirectoALaVentanaPrincipal()
+        Dim primero As New Programa()
+        primero.Ventana("Bienvenido")
+        Programa.Xdotool("key Tab sleep 0.3 key Tab sleep 0.3 key space sleep 0.3 key Return")
+        primero.Salir()
+
+        Dim segundo As New Programa(primero)
+        Assert.IsNotEmpty(segundo.Ventana("Verificador Melrotor para Firma"))
+        Assert.IsEmpty(segundo.Ventana("Bienvenido", False))
+        segundo.Salir()
+    End Sub
+
+    <Test()>
+    Public Sub VolverAMostrarBienvenida_GuardaQueSeMuestre()
+        MySettings.Default.VerExplicacion = False
+        MySettings.Default.Save()
+        Dim aviso As String = Nothing
+        AlAbrirse(Sub(caja)
+                      aviso = TextoDe(caja)
+                      caja.Close()
+                  End Sub)
+        Forms.MainForm.VolverAMostrarBienvenidaToolStripMenuItem4.PerformClick()
+
+        StringAssert.StartsWith("La próxima vez que inicie la aplicación volverá a aparecer", aviso)
+        Assert.IsTrue(New MySettings().VerExplicacion)
+    End Sub
+
+    <Test()>
+    Public Sub SinBienvenida_LaVentanaMostradaEsLaQueRecibeLosResultados()
+        MySettings.Default.VerExplicacion = False
+        Forms.PantallaBienvenida = Nothing
+        Forms.PantallaBienvenida.Show()
+        Esperar(Function() Forms.MainForm.Visible)
+        Forms.MainForm.Hide()
     End Sub
 
 End Class
