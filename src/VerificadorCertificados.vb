@@ -45,6 +45,7 @@ Public Class VerificadorCertificados
                     If certificadoX509.SubjectDN.ToString.Equals(certificado.SubjectDN.ToString) Then Continue For 'No considerar el firmante dentro de los certificados intermedios
                     If certificadoX509.SubjectDN.ToString.Equals(certificado.IssuerDN.ToString) Then
                         certificadosIntermedios.Add((certificadoX509))
+                        x509chain.ChainPolicy.ExtraStore.Add(New X509Certificate2(certificadoX509.GetEncoded))
                     End If
                 Next
 
@@ -78,9 +79,9 @@ Public Class VerificadorCertificados
                 If isTS Then
                     ' The certificate is copied into a public field that the caller can read after
                     ' the call.
-                    X509_Sello.Import(certificado.GetEncoded)
+                    X509_Sello = New X509Certificate2(certificado.GetEncoded)
                 Else
-                    X509_forVerify.Import(certificado.GetEncoded)
+                    X509_forVerify = New X509Certificate2(certificado.GetEncoded)
                 End If
 
                 ' AllFlags makes Build succeed despite errors. The rating therefore comes from

@@ -1,7 +1,8 @@
 Imports System.Reflection
 
-' Shared by the tests: a temporary HOME, so that settings and certificate stores are not the
-' user's, and the means to answer the modal windows the program opens.
+' Shared by the tests: a folder for their files, and the means to answer the modal windows the
+' program opens. The README's test command gives the run a HOME of its own, so that the settings
+' and certificate stores that Mono finds there are not the user's.
 <Assembly: Apartment(Threading.ApartmentState.STA)>
 
 <SetUpFixture()>
@@ -13,7 +14,6 @@ Public Class Entorno
     Public Sub Preparar()
         Carpeta = Path.Combine(Path.GetTempPath(), "MelteDex.Tests." & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Carpeta)
-        Environment.SetEnvironmentVariable("HOME", Carpeta)
     End Sub
 
 End Class
@@ -39,18 +39,30 @@ Public Module Ayudante
 
     ' Answers Mono's file dialog with a path, as a user typing it and pressing Open or Save.
     Public Sub Elegir(ByVal dialogo As Form, ByVal ruta As String)
-        dialogo.Controls.OfType(Of ComboBox).First.Text = ruta
+        dialogo.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = ruta
         dialogo.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
     End Sub
 
-    ' Lets the message loop run until condicion holds, for at most 30 seconds.
+    ' Lets the message loop run until condicion holds, for at most 30 seconds; a window left
+    ' modal by then is closed and named in the failure.
     Public Sub Esperar(ByVal condicion As Func(Of Boolean))
         Dim limite As Date = Date.Now.AddSeconds(30)
+        Dim inesperadas As String = ""
+        Dim reloj As New Timer With {.Interval = 1000}
+        AddHandler reloj.Tick, Sub()
+                                   If Date.Now < limite Then Return
+                                   For Each modal As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                                       inesperadas &= " " & modal.Text
+                                       modal.Close()
+                                   Next
+                               End Sub
+        reloj.Start()
         Do Until condicion() OrElse Date.Now > limite
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop
-        Assert.That(condicion(), "no llegó a tiempo")
+        reloj.Dispose()
+        Assert.That(condicion(), "no llegó a tiempo" & inesperadas)
     End Sub
 
 End Module
@@ -60,17 +72,20 @@ End Module
 Public Class Programa
 
     Public Proceso As Process
+    Private Shared Ultimo As Process
 
-    Public Sub New()
+    ' Starts it in a new HOME, or in that of an earlier one; the test's own windows are hidden
+    ' first, so that the keys reach the program's, and one left running by a failed test is ended.
+    Public Sub New(Optional ByVal anterior As Programa = Nothing)
+        For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+            ventana.Hide()
+        Next
+        Application.DoEvents()
         Dim inicio As New ProcessStartInfo("mono", """" & GetType(MainForm).Assembly.Location & """") With {.UseShellExecute = False}
-        inicio.EnvironmentVariables("HOME") = Path.Combine(Entorno.Carpeta, Guid.NewGuid.ToString("N"))
+        inicio.EnvironmentVariables("HOME") = If(anterior Is Nothing, Path.Combine(Entorno.Carpeta, Guid.NewGuid.ToString("N")), anterior.Proceso.StartInfo.EnvironmentVariables("HOME"))
+        If Ultimo IsNot Nothing AndAlso Not Ultimo.HasExited Then Ultimo.Kill()
         Proceso = Process.Start(inicio)
-    End Sub
-
-    Public Sub New(ByVal anterior As Programa)
-        Dim inicio As New ProcessStartInfo("mono", """" & GetType(MainForm).Assembly.Location & """") With {.UseShellExecute = False}
-        inicio.EnvironmentVariables("HOME") = anterior.Proceso.StartInfo.EnvironmentVariables("HOME")
-        Proceso = Process.Start(inicio)
+        Ultimo = Proceso
     End Sub
 
     Public Shared Function Xdotool(ByVal argumentos As String) As String
@@ -86,6 +101,11 @@ Public Class Programa
     Public Function Ventana(ByVal titulo As String, Optional ByVal esperar As Boolean = True) As String
         Return Xdotool(If(esperar, "search --sync", "search") & " --onlyvisible --pid " & Proceso.Id & " --name ""^" & titulo & "$""")
     End Function
+
+    ' Types the keys into the visible window with this title.
+    Public Sub Teclear(ByVal titulo As String, ByVal teclas As String)
+        Xdotool("windowfocus " & Ventana(titulo) & " sleep 0.3 " & teclas)
+    End Sub
 
     ' Archivo → Salir in the main window, and the process has ended without a fault.
     Public Sub Salir()

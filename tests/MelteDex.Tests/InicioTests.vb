@@ -21,20 +21,18 @@ Public Class InicioTests
     <Test()>
     Public Sub Inicio_CincoPaginasDeBienvenidaLlevanALaVentanaPrincipalYSalirTermina()
         Dim programa As New Programa()
-        Assert.IsNotEmpty(programa.Ventana("Bienvenido"))
-        Programa.Xdotool("key Return sleep 0.3 key Return sleep 0.3 key Return sleep 0.3 key Return sleep 1")
+        programa.Teclear("Bienvenido", "key Return sleep 0.3 key Return sleep 0.3 key Return sleep 0.3 key Return sleep 1")
         Assert.IsNotEmpty(programa.Ventana("Bienvenido", False))
         Assert.IsEmpty(programa.Ventana("Verificador Melrotor para Firma", False))
 
-        Programa.Xdotool("key Return")
+        programa.Teclear("Bienvenido", "key Return")
         programa.Salir()
     End Sub
 
     <Test()>
     Public Sub NoVolverAMostrar_ElSiguienteInicioVaDirectoALaVentanaPrincipal()
         Dim primero As New Programa()
-        primero.Ventana("Bienvenido")
-        Programa.Xdotool("key Tab sleep 0.3 key Tab sleep 0.3 key space sleep 0.3 key Return")
+        primero.Teclear("Bienvenido", "key Tab sleep 0.3 key Tab sleep 0.3 key space sleep 0.3 key Return")
         primero.Salir()
 
         Dim segundo As New Programa(primero)

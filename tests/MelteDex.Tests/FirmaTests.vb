@@ -1,0 +1,93 @@
+Imports System.Security.Cryptography.X509Certificates
+Imports MelteDex.My
+
+' Jobs 5, 7 and 9: load and verify a signature, compare a file with it, save the signer's
+' certificate.
+Public Class FirmaTests
+
+    <Test()>
+    Public Sub CargarFirma_DerBase64YArmadura()
+        Dim der As Byte() = Firmar(False)
+        Dim armadura As String = "-----BEGIN PKCS7-----" & vbLf & Convert.ToBase64String(Firmar(True), Base64FormattingOptions.InsertLineBreaks) & vbLf & "-----END PKCS7-----" & vbLf
+        For Each ruta As String In {Archivo("firma.p7s", der), Archivo("firma64.p7s", Text.Encoding.ASCII.GetBytes(Convert.ToBase64String(der))), Archivo("firma.p7m", Text.Encoding.ASCII.GetBytes(armadura))}
+            Cargar(ruta)
+            With Forms.MainForm
+                StringAssert.Contains("Firmado por: Firmante MelteDex", .MainBox.Text, ruta)
+                StringAssert.Contains("Avalado por: Intermedia MelteDex", .MainBox.Text, ruta)
+                Assert.AreEqual("SHA256withRSA", .SignatureAlgBox.Text, ruta)
+                Assert.AreEqual("SHA256", .HashAlgBox.Text, ruta)
+                Assert.AreEqual(Hex(Security.Cryptography.SHA256.Create().ComputeHash(Contenido)), .HashBox.Text, ruta)
+                Assert.AreEqual(128 * 2, .SignatureBox.Text.Length, ruta)
+                Assert.IsTrue(.ShowCertButton.Enabled AndAlso .SaveCertButton.Enabled, ruta)
+            End With
+        Next
+    End Sub
+
+    <Test()>
+    Public Sub CargarFirma_CorruptaNoDejaNadaDeLaAnterior()
+        Cargar(Archivo("buena.p7s", Firmar(False)))
+        Dim aviso As String = Nothing
+        AlAbrirse(Sub(dialogo)
+                      AlAbrirse(Sub(caja)
+                                    aviso = TextoDe(caja)
+                                    caja.Close()
+                                End Sub)
+                      Elegir(dialogo, Archivo("corrupta.p7s", {1, 2, 3}))
+                  End Sub)
+        Forms.MainForm.LoadCertButton.PerformClick()
+        Esperar(Function() aviso IsNot Nothing)
+
+        Assert.AreEqual("El mensaje firmado está corrupto o mal formado", aviso)
+        With Forms.MainForm
+            Assert.AreEqual("", .MainBox.Text & .HashBox.Text & .SignatureBox.Text & .HashAlgBox.Text)
+            Assert.IsFalse(.CompareButton.Enabled OrElse .ShowCertButton.Enabled OrElse .SaveCertButton.Enabled)
+        End With
+    End Sub
+
+    <Test()>
+    Public Sub CargarFirma_LaArmaduraEmpiezaEnSuUltimoBegin()
+        Dim armadura As String = "Firma de prueba" & vbLf & "-----BEGIN PKCS7-----" & vbLf & "no es base64" & vbLf &
+                                 "-----BEGIN PKCS7-----" & vbLf & Convert.ToBase64String(Firmar(False)) & vbLf & "-----END PKCS7-----" & vbLf & "fin"
+        Cargar(Archivo("armadura.p7b", Text.Encoding.ASCII.GetBytes(armadura)))
+        StringAssert.Contains("Firmado por: Firmante MelteDex", Forms.MainForm.MainBox.Text)
+    End Sub
+
+    <Test()>
+    Public Sub CargarFirma_LaIntermediaDeLaFirmaCompletaLaCadena()
+        Dim confianza As New X509Store(StoreName.Root, StoreLocation.CurrentUser)
+        confianza.Open(OpenFlags.ReadWrite)
+        confianza.Add(New X509Certificate2(Raiz.GetEncoded()))
+        confianza.Close()
+
+        Cargar(Archivo("cadena.p7s", Firmar(False)))
+        StringAssert.Contains("Firmado por: Firmante MelteDex", Forms.MainForm.MainBox.Text)
+        StringAssert.DoesNotContain("No se ha podido construir la cadena", Forms.MainForm.MainBox.Text)
+    End Sub
+
+    <Test()>
+    Public Sub CompararArchivo_IgualEsExitosoYCambiadoFallido()
+        Cargar(Archivo("comparada.p7s", Firmar(False)))
+        For Each caso In {New With {.Datos = Contenido, .Color = Color.LightGreen, .Texto = "La comparación ha sido exitosa."},
+                          New With {.Datos = Text.Encoding.UTF8.GetBytes("Documento cambiado"), .Color = Color.OrangeRed, .Texto = "La comparación ha sido FALLIDA."}}
+            Dim ruta As String = Archivo("documento" & caso.Color.Name & ".txt", caso.Datos)
+            AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
+            Forms.MainForm.CompareButton.PerformClick()
+            Esperar(Function() Forms.MainForm.CompareButton.Enabled)
+
+            Assert.AreEqual(Hex(Security.Cryptography.SHA256.Create().ComputeHash(caso.Datos)), Forms.MainForm.HashFileBox.Text)
+            Assert.AreEqual(caso.Color, Forms.MainForm.HashFileBox.BackColor)
+            StringAssert.StartsWith(caso.Texto, Forms.MainForm.SuccessBox.Text)
+        Next
+    End Sub
+
+    <Test()>
+    Public Sub GuardarCertificado_EscribeElDelFirmanteEnDer()
+        Cargar(Archivo("guardada.p7s", Firmar(False)))
+        Dim ruta As String = Path.Combine(Entorno.Carpeta, "firmante.crt")
+        AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
+        Forms.MainForm.SaveCertButton.PerformClick()
+
+        Assert.AreEqual(Firmante.GetEncoded(), File.ReadAllBytes(ruta))
+    End Sub
+
+End Class
