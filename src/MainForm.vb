@@ -60,6 +60,8 @@ Public Class MainForm
         CompareButton.Enabled = False
         SaveCertButton.Enabled = False
         ShowCertButton.Enabled = False
+        saveTSCert.Enabled = False
+        showTSCert.Enabled = False
         HashBox.Text = ""
         HashFileBox.Text = ""
         HashFileBox.BackColor = System.Drawing.Color.FromArgb(224, 224, 224)

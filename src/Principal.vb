@@ -137,7 +137,7 @@ Public Class Seguridad
                 'extraer el desplazamiento del set/sequence
                 Dim [set] As Asn1.DerSet = DirectCast(attr.AttrValues, Asn1.DerSet)
                 'extraer el set
-                Dim setencapsulado As New Asn1.DerSequence([set](0))
+                Dim setencapsulado As New Asn1.DerSequence(New Asn1.Cmp.PkiStatusInfo(0), [set](0))
 
                 encoded = setencapsulado.GetEncoded
 
@@ -156,12 +156,12 @@ Public Class Seguridad
                     Dim text As String = "{\rtf1\ansi "
                     text += "{\b La entidad de sello de tiempo no ha incluido certificado electrónico en el Sello de Tiempo. }"
                     text += "\par" + Environment.NewLine
-                    My.Forms.MainForm.SecondBox.Text = text
+                    My.Forms.MainForm.SecondBox.Rtf = text
                     My.Forms.MainForm.SecondBox.BackColor = Color.LightYellow
                     My.Forms.MainForm.showTSCert.Enabled = False
                     My.Forms.MainForm.saveTSCert.Enabled = False
 
-                    Return True
+                    Return False
 
                 End If
 

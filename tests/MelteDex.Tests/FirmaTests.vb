@@ -24,8 +24,8 @@ Public Class FirmaTests
     End Sub
 
     <Test()>
-    Public Sub CargarFirma_CorruptaNoDejaNadaDeLaAnterior()
-        Cargar(Archivo("buena.p7s", Firmar(False)))
+    Public Sub CargarFirma_CorruptaNoDejaNadaDeLaAnteriorSellada()
+        Cargar(Archivo("buena.p7s", Sellar(Firmar(False), ClavesSello.Private, True)))
         Dim aviso As String = Nothing
         AlAbrirse(Sub(dialogo)
                       AlAbrirse(Sub(caja)
@@ -40,7 +40,8 @@ Public Class FirmaTests
         Assert.AreEqual("El mensaje firmado está corrupto o mal formado", aviso)
         With Forms.MainForm
             Assert.AreEqual("", .MainBox.Text & .HashBox.Text & .SignatureBox.Text & .HashAlgBox.Text)
-            Assert.IsFalse(.CompareButton.Enabled OrElse .ShowCertButton.Enabled OrElse .SaveCertButton.Enabled)
+            Assert.AreEqual("", .SecondBox.Text & .signingTimeBox.Text & .TextBox1.Text)
+            Assert.IsFalse(.CompareButton.Enabled OrElse .ShowCertButton.Enabled OrElse .SaveCertButton.Enabled OrElse .showTSCert.Enabled OrElse .saveTSCert.Enabled)
         End With
     End Sub
 

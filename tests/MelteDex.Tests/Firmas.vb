@@ -64,10 +64,10 @@ Public Module Firmas
         Dim datos As New CmsSignedData(firma)
         Dim firmante As SignerInformation = datos.GetSignerInfos().GetSigners().Cast(Of SignerInformation).First()
         Dim peticion As TimeStampRequest = New TimeStampRequestGenerator().Generate(TspAlgorithms.Sha256, DigestUtilities.CalculateDigest("SHA256", firmante.GetSignature()))
-        Dim generador As New TimeStampTokenGenerator(firmaSello, Sello, TspAlgorithms.Sha256, "1.2.3.4")
-        If conCertificado Then generador.SetCertificates(Almacen(Sello))
-        Dim token As TimeStampToken = generador.Generate(peticion, BigInteger.One, Date.UtcNow)
-        Dim atributo As New Org.BouncyCastle.Asn1.Cms.Attribute(PkcsObjectIdentifiers.IdAASignatureTimeStampToken, New DerSet(token.ToCmsSignedData().ContentInfo))
+        Dim token As CmsSignedData = New TimeStampTokenGenerator(firmaSello, Sello, TspAlgorithms.Sha256, "1.2.3.4").Generate(peticion, BigInteger.One, Date.UtcNow).ToCmsSignedData()
+        ' The generator of BouncyCastle 1.8.1 leaves out the certificates it is given.
+        If conCertificado Then token = CmsSignedData.ReplaceCertificatesAndCrls(token, Almacen(Sello), Nothing, Nothing)
+        Dim atributo As New Org.BouncyCastle.Asn1.Cms.Attribute(PkcsObjectIdentifiers.IdAASignatureTimeStampToken, New DerSet(token.ContentInfo))
         Dim sellado As SignerInformation = SignerInformation.ReplaceUnsignedAttributes(firmante, New Org.BouncyCastle.Asn1.Cms.AttributeTable(New Asn1EncodableVector(atributo)))
         Return CmsSignedData.ReplaceSigners(datos, New SignerInformationStore(New ArrayList From {sellado})).GetEncoded()
     End Function
