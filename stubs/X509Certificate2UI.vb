@@ -7,7 +7,7 @@ Namespace Global.pki.certificados
     Public Class X509Certificate2UI
 
         Public Shared Sub DisplayCertificate(ByVal certificate As X509Certificate2)
-            Dim ventana As New Form With {.Text = "Certificado", .Size = New Size(520, 260), .StartPosition = FormStartPosition.CenterParent}
+            Dim ventana As New Form With {.Text = "Certificado", .Size = New Size(520, 260), .StartPosition = FormStartPosition.CenterScreen}
             ventana.Controls.Add(New TextBox With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill, .Text =
                 "Emitido para: " & certificate.Subject & vbCrLf &
                 "Emitido por: " & certificate.Issuer & vbCrLf &
