@@ -16,6 +16,11 @@ Public Class Entorno
         Directory.CreateDirectory(Carpeta)
     End Sub
 
+    <OneTimeTearDown()>
+    Public Sub Limpiar()
+        Directory.Delete(Carpeta, True)
+    End Sub
+
 End Class
 
 Public Module Ayudante

@@ -46,6 +46,24 @@ Public Class FirmaTests
     End Sub
 
     <Test()>
+    Public Sub CargarFirma_GrandeAvisaYSeLeeEntera()
+        Dim aviso As String = Nothing
+        AlAbrirse(Sub(dialogo)
+                      AlAbrirse(Sub(caja)
+                                    aviso = TextoDe(caja)
+                                    caja.Close()
+                                End Sub)
+                      Elegir(dialogo, Archivo("grande.p7s", Firmar(True, New Byte(20000) {})))
+                  End Sub)
+        Forms.MainForm.Show()
+        Forms.MainForm.LoadCertButton.PerformClick()
+        Esperar(Function() Forms.MainForm.CompareButton.Enabled)
+
+        StringAssert.StartsWith("Se está tratando de abrir un archivo de gran extensión", aviso)
+        Assert.AreEqual(Hex(Security.Cryptography.SHA256.Create().ComputeHash(New Byte(20000) {})), Forms.MainForm.HashBox.Text)
+    End Sub
+
+    <Test()>
     Public Sub CargarFirma_LaArmaduraEmpiezaEnSuUltimoBegin()
         Dim armadura As String = "Firma de prueba" & vbLf & "-----BEGIN PKCS7-----" & vbLf & "no es base64" & vbLf &
                                  "-----BEGIN PKCS7-----" & vbLf & Convert.ToBase64String(Firmar(False)) & vbLf & "-----END PKCS7-----" & vbLf & "fin"
@@ -79,6 +97,25 @@ Public Class FirmaTests
             Assert.AreEqual(caso.Color, Forms.MainForm.HashFileBox.BackColor)
             StringAssert.StartsWith(caso.Texto, Forms.MainForm.SuccessBox.Text)
         Next
+    End Sub
+
+    <Test()>
+    Public Sub CompararArchivo_LargoMuestraLaEsperaYLaCierraAlTerminar()
+        Cargar(Archivo("larga.p7s", Firmar(False)))
+        Dim ruta As String = Path.Combine(Entorno.Carpeta, "grande.bin")
+        Using grande As FileStream = File.Create(ruta)
+            grande.SetLength(400L * 1024 * 1024)
+        End Using
+        Dim espera As Form = Nothing
+        AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
+        Forms.MainForm.CompareButton.PerformClick()
+        Esperar(Function()
+                    espera = If(espera, System.Windows.Forms.Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Espere por favor..." AndAlso f.Visible))
+                    Return Forms.MainForm.CompareButton.Enabled
+                End Function)
+
+        Assert.IsNotNull(espera)
+        Assert.IsFalse(espera.Visible)
     End Sub
 
     <Test()>

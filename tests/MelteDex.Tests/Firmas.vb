@@ -50,13 +50,13 @@ Public Module Firmas
         Return X509StoreFactory.Create("Certificate/Collection", New X509CollectionStoreParameters(certificados))
     End Function
 
-    ' A CMS signature of Contenido with the usual signed attributes, carrying the signer's
-    ' certificate and its intermediate CA.
-    Public Function Firmar(ByVal adjunta As Boolean) As Byte()
+    ' A CMS signature of Contenido, or of other content, with the usual signed attributes,
+    ' carrying the signer's certificate and its intermediate CA.
+    Public Function Firmar(ByVal adjunta As Boolean, Optional ByVal firmado As Byte() = Nothing) As Byte()
         Dim generador As New CmsSignedDataGenerator()
         generador.AddSigner(ClavesFirmante.Private, Firmante, CmsSignedGenerator.DigestSha256)
         generador.AddCertificates(Almacen(Firmante, Intermedia))
-        Return generador.Generate(New CmsProcessableByteArray(Contenido), adjunta).GetEncoded()
+        Return generador.Generate(New CmsProcessableByteArray(If(firmado, Contenido)), adjunta).GetEncoded()
     End Function
 
     ' The signature with an RFC 3161 token over its signer's signature, signed with firmaSello.
