@@ -1,8 +1,8 @@
 Imports System.Security.Cryptography.X509Certificates
 Imports MelteDex.My
 
-' Jobs 5, 7 and 9: load and verify a signature, compare a file with it, save the signer's
-' certificate.
+' Jobs 5, 7, 9 and 11: load and verify a signature, compare a file with it, save the signer's
+' and the time-stamp authority's certificates.
 Public Class FirmaTests
 
     <Test()>
@@ -26,16 +26,7 @@ Public Class FirmaTests
     <Test()>
     Public Sub CargarFirma_CorruptaNoDejaNadaDeLaAnteriorSellada()
         Cargar(Archivo("buena.p7s", Sellar(Firmar(False), ClavesSello.Private, True)))
-        Dim aviso As String = Nothing
-        AlAbrirse(Sub(dialogo)
-                      AlAbrirse(Sub(caja)
-                                    aviso = TextoDe(caja)
-                                    caja.Close()
-                                End Sub)
-                      Elegir(dialogo, Archivo("corrupta.p7s", {1, 2, 3}))
-                  End Sub)
-        Forms.MainForm.LoadCertButton.PerformClick()
-        Esperar(Function() aviso IsNot Nothing)
+        Dim aviso As String = CargarConAviso(Archivo("corrupta.p7s", {1, 2, 3}))
 
         Assert.AreEqual("El mensaje firmado está corrupto o mal formado", aviso)
         With Forms.MainForm
@@ -47,16 +38,7 @@ Public Class FirmaTests
 
     <Test()>
     Public Sub CargarFirma_GrandeAvisaYSeLeeEntera()
-        Dim aviso As String = Nothing
-        AlAbrirse(Sub(dialogo)
-                      AlAbrirse(Sub(caja)
-                                    aviso = TextoDe(caja)
-                                    caja.Close()
-                                End Sub)
-                      Elegir(dialogo, Archivo("grande.p7s", Firmar(True, New Byte(20000) {})))
-                  End Sub)
-        Forms.MainForm.Show()
-        Forms.MainForm.LoadCertButton.PerformClick()
+        Dim aviso As String = CargarConAviso(Archivo("grande.p7s", Firmar(True, New Byte(20000) {})))
         Esperar(Function() Forms.MainForm.CompareButton.Enabled)
 
         StringAssert.StartsWith("Se está tratando de abrir un archivo de gran extensión", aviso)
@@ -119,13 +101,15 @@ Public Class FirmaTests
     End Sub
 
     <Test()>
-    Public Sub GuardarCertificado_EscribeElDelFirmanteEnDer()
-        Cargar(Archivo("guardada.p7s", Firmar(False)))
-        Dim ruta As String = Path.Combine(Entorno.Carpeta, "firmante.crt")
-        AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
-        Forms.MainForm.SaveCertButton.PerformClick()
+    Public Sub GuardarCertificado_DelFirmanteYDeLaEntidadDeSelladoEnDer()
+        Cargar(Archivo("guardada.p7s", Sellar(Firmar(False), ClavesSello.Private, True)))
+        For Each caso In {New With {.Boton = Forms.MainForm.SaveCertButton, .Certificado = Firmante}, New With {.Boton = Forms.MainForm.saveTSCert, .Certificado = Sello}}
+            Dim ruta As String = Path.Combine(Entorno.Carpeta, caso.Boton.Name & ".crt")
+            AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
+            caso.Boton.PerformClick()
 
-        Assert.AreEqual(Firmante.GetEncoded(), File.ReadAllBytes(ruta))
+            Assert.AreEqual(caso.Certificado.GetEncoded(), File.ReadAllBytes(ruta))
+        Next
     End Sub
 
 End Class

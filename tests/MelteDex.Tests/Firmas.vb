@@ -87,6 +87,22 @@ Public Module Firmas
         Esperar(Function() Forms.MainForm.CompareButton.Enabled)
     End Sub
 
+    ' The same for a load that shows a MsgBox: its text, once the box is closed.
+    Public Function CargarConAviso(ByVal ruta As String) As String
+        Dim aviso As String = Nothing
+        AlAbrirse(Sub(dialogo)
+                      AlAbrirse(Sub(caja)
+                                    aviso = TextoDe(caja)
+                                    caja.Close()
+                                End Sub)
+                      Elegir(dialogo, ruta)
+                  End Sub)
+        Forms.MainForm.Show()
+        Forms.MainForm.LoadCertButton.PerformClick()
+        Esperar(Function() aviso IsNot Nothing)
+        Return aviso
+    End Function
+
     Public Function Hex(ByVal datos As Byte()) As String
         Return BitConverter.ToString(datos).Replace("-", "")
     End Function

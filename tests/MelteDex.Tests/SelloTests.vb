@@ -1,6 +1,6 @@
 Imports MelteDex.My
 
-' Jobs 6 and 11: the RFC 3161 time stamp inside a signature, and the authority's certificate.
+' Job 6: the RFC 3161 time stamp inside a signature.
 Public Class SelloTests
 
     <Test()>
@@ -27,16 +27,6 @@ Public Class SelloTests
             Assert.AreEqual("Sin sello de tiempo", .signingTimeBox.Text)
             Assert.IsFalse(.showTSCert.Enabled OrElse .saveTSCert.Enabled)
         End With
-    End Sub
-
-    <Test()>
-    Public Sub GuardarCertificadoDelSello_EscribeElDeLaEntidadEnDer()
-        Cargar(Archivo("guardarsello.p7s", Sellar(Firmar(False), ClavesSello.Private, True)))
-        Dim ruta As String = Path.Combine(Entorno.Carpeta, "sello.crt")
-        AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
-        Forms.MainForm.saveTSCert.PerformClick()
-
-        Assert.AreEqual(Sello.GetEncoded(), File.ReadAllBytes(ruta))
     End Sub
 
 End Class
