@@ -59,6 +59,7 @@ Public Class InicioTests
     <Test()>
     Public Sub SinBienvenida_LaVentanaMostradaEsLaQueRecibeLosResultados()
         MySettings.Default.VerExplicacion = False
+        Forms.MainForm.Hide()
         Forms.PantallaBienvenida = Nothing
         Forms.PantallaBienvenida.Show()
         Esperar(Function() Forms.MainForm.Visible)
