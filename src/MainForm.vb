@@ -312,6 +312,8 @@ Public Class MainForm
                 Case resultado.Otros
                     MsgBox("No se ha empleado RSA como algoritmo de encriptación, por lo que no podemos mostrar el resumen desencriptado", MsgBoxStyle.Information, "Aviso informativo")
             End Select
+            ' A digest taken from the signed attributes is shown whatever the algorithm.
+            If hash IsNot Nothing Then HashBox.Text = ToHex(hash) : HashAlgBox.Text = digestName
 
             CompareButton.Enabled = True
 

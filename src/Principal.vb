@@ -114,6 +114,14 @@ Public Class Seguridad
                     Return MainForm.resultado.Otros
                 End If
             End If
+
+            ' Con el resumen tomado de los atributos firmados, la firma se comprueba sobre ellos
+            Dim atributosFirmados() As Byte = Siginfo.GetEncodedSignedAttributes()
+            sig.BlockUpdate(atributosFirmados, 0, atributosFirmados.Length)
+            If Not sig.VerifySignature(Siginfo.GetSignature()) Then Return MainForm.resultado.Fallo
+            If encriptationtype.Equals("RSA") Then Return MainForm.resultado.RSA
+            If encriptationtype.Equals("DSA") Then Return MainForm.resultado.DSA
+            Return MainForm.resultado.Otros
         Catch e As Exception
             MsgBox("Error imprevisto en las comprobaciones extra", MsgBoxStyle.Information, "Error imprevisto")
             Return MainForm.resultado.Fallo
@@ -185,6 +193,7 @@ Public Class Seguridad
                     My.Forms.MainForm.showTSCert.Enabled = False
                     My.Forms.MainForm.saveTSCert.Enabled = False
                     check_tstamp = False
+                    Return False
                 End Try
 
                 ' comprobamos que el sellado es correcto

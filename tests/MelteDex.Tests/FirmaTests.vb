@@ -1,4 +1,8 @@
 Imports System.Security.Cryptography.X509Certificates
+Imports Org.BouncyCastle.Crypto
+Imports Org.BouncyCastle.Crypto.Generators
+Imports Org.BouncyCastle.Crypto.Parameters
+Imports Org.BouncyCastle.Security
 Imports MelteDex.My
 
 ' Jobs 5, 7, 9 and 11: load and verify a signature, compare a file with it, save the signer's
@@ -54,6 +58,15 @@ Public Class FirmaTests
     End Sub
 
     <Test()>
+    Public Sub CargarFirma_ConUnValorQueSuCertificadoNoVerificaNoDaResumenNiComparacion()
+        Cargar(Archivo("ajena.p7s", FirmarCon(False, Nothing, Tuple.Create(ClavesRaiz.Private, Firmante))), Function() Forms.MainForm.MainBox.Text <> "")
+
+        StringAssert.Contains("Firmado por: Firmante MelteDex", Forms.MainForm.MainBox.Text)
+        Assert.AreEqual("", Forms.MainForm.HashBox.Text & Forms.MainForm.SignatureBox.Text)
+        Assert.IsFalse(Forms.MainForm.CompareButton.Enabled)
+    End Sub
+
+    <Test()>
     Public Sub CargarFirma_LaIntermediaDeLaFirmaCompletaLaCadena()
         Dim confianza As New X509Store(StoreName.Root, StoreLocation.CurrentUser)
         confianza.Open(OpenFlags.ReadWrite)
@@ -70,15 +83,28 @@ Public Class FirmaTests
         Cargar(Archivo("comparada.p7s", Firmar(False)))
         For Each caso In {New With {.Datos = Contenido, .Color = Color.LightGreen, .Texto = "La comparación ha sido exitosa."},
                           New With {.Datos = Text.Encoding.UTF8.GetBytes("Documento cambiado"), .Color = Color.OrangeRed, .Texto = "La comparación ha sido FALLIDA."}}
-            Dim ruta As String = Archivo("documento" & caso.Color.Name & ".txt", caso.Datos)
-            AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
-            Forms.MainForm.CompareButton.PerformClick()
-            Esperar(Function() Forms.MainForm.CompareButton.Enabled)
+            Comparar(Archivo("documento" & caso.Color.Name & ".txt", caso.Datos))
 
             Assert.AreEqual(Hex(Security.Cryptography.SHA256.Create().ComputeHash(caso.Datos)), Forms.MainForm.HashFileBox.Text)
             Assert.AreEqual(caso.Color, Forms.MainForm.HashFileBox.BackColor)
             StringAssert.StartsWith(caso.Texto, Forms.MainForm.SuccessBox.Text)
         Next
+    End Sub
+
+    <Test()>
+    Public Sub CompararArchivo_ConFirmaDsaUsaElResumenDeSusAtributos()
+        Dim parametros As New DsaParametersGenerator()
+        parametros.Init(1024, 80, New SecureRandom())
+        Dim generador As New DsaKeyPairGenerator()
+        generador.Init(New DsaKeyGenerationParameters(New SecureRandom(), parametros.GenerateParameters()))
+        Dim claves As AsymmetricCipherKeyPair = generador.GenerateKeyPair()
+        Dim aviso As String = CargarConAviso(Archivo("dsa.p7s", FirmarCon(False, Nothing, Tuple.Create(claves.Private, Certificado("Firmante DSA", claves, Intermedia, ClavesIntermedia, False, False)))))
+        Esperar(Function() Forms.MainForm.CompareButton.Enabled)
+        Comparar(Archivo("documentodsa.txt", Contenido))
+
+        StringAssert.StartsWith("Se ha empleado DSA", aviso)
+        Assert.AreEqual("SHA256withDSA", Forms.MainForm.SignatureAlgBox.Text)
+        StringAssert.StartsWith("La comparación ha sido exitosa.", Forms.MainForm.SuccessBox.Text)
     End Sub
 
     <Test()>

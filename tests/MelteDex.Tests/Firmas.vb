@@ -18,9 +18,9 @@ Public Module Firmas
 
     Public ReadOnly ClavesRaiz As AsymmetricCipherKeyPair = Claves()
     Public ReadOnly Raiz As X509Certificate = Certificado("Raiz MelteDex", ClavesRaiz, Nothing, ClavesRaiz, True, False)
-    Private ReadOnly ClavesIntermedia As AsymmetricCipherKeyPair = Claves()
+    Public ReadOnly ClavesIntermedia As AsymmetricCipherKeyPair = Claves()
     Public ReadOnly Intermedia As X509Certificate = Certificado("Intermedia MelteDex", ClavesIntermedia, Raiz, ClavesRaiz, True, False)
-    Private ReadOnly ClavesFirmante As AsymmetricCipherKeyPair = Claves()
+    Public ReadOnly ClavesFirmante As AsymmetricCipherKeyPair = Claves()
     Public ReadOnly Firmante As X509Certificate = Certificado("Firmante MelteDex", ClavesFirmante, Intermedia, ClavesIntermedia, False, False)
     Public ReadOnly ClavesSello As AsymmetricCipherKeyPair = Claves()
     Public ReadOnly Sello As X509Certificate = Certificado("Sellado MelteDex", ClavesSello, Raiz, ClavesRaiz, False, True)
@@ -32,7 +32,7 @@ Public Module Firmas
         Return generador.GenerateKeyPair()
     End Function
 
-    Private Function Certificado(ByVal nombre As String, ByVal suyas As AsymmetricCipherKeyPair, ByVal emisor As X509Certificate, ByVal delEmisor As AsymmetricCipherKeyPair, ByVal esCA As Boolean, ByVal sella As Boolean) As X509Certificate
+    Public Function Certificado(ByVal nombre As String, ByVal suyas As AsymmetricCipherKeyPair, ByVal emisor As X509Certificate, ByVal delEmisor As AsymmetricCipherKeyPair, ByVal esCA As Boolean, ByVal sella As Boolean) As X509Certificate
         Dim generador As New X509V3CertificateGenerator()
         generador.SetSerialNumber(BigInteger.ValueOf(Date.Now.Ticks))
         generador.SetSubjectDN(New X509Name("CN=" & nombre))
@@ -53,9 +53,17 @@ Public Module Firmas
     ' A CMS signature of Contenido, or of other content, with the usual signed attributes,
     ' carrying the signer's certificate and its intermediate CA.
     Public Function Firmar(ByVal adjunta As Boolean, Optional ByVal firmado As Byte() = Nothing) As Byte()
+        Return FirmarCon(adjunta, firmado, Tuple.Create(ClavesFirmante.Private, Firmante))
+    End Function
+
+    ' The same, by each of these keys with its certificate.
+    Public Function FirmarCon(ByVal adjunta As Boolean, ByVal firmado As Byte(), ByVal ParamArray firmantes As Tuple(Of AsymmetricKeyParameter, X509Certificate)()) As Byte()
         Dim generador As New CmsSignedDataGenerator()
-        generador.AddSigner(ClavesFirmante.Private, Firmante, CmsSignedGenerator.DigestSha256)
-        generador.AddCertificates(Almacen(Firmante, Intermedia))
+        For Each firma In firmantes
+            generador.AddSigner(firma.Item1, firma.Item2, CmsSignedGenerator.DigestSha256)
+            generador.AddCertificates(Almacen(firma.Item2))
+        Next
+        generador.AddCertificates(Almacen(Intermedia))
         Return generador.Generate(New CmsProcessableByteArray(If(firmado, Contenido)), adjunta).GetEncoded()
     End Function
 
@@ -79,11 +87,18 @@ Public Module Firmas
     End Function
 
     ' Cargar archivo de firma with this file, as a user does in the shown main window, until the
-    ' load has ended.
-    Public Sub Cargar(ByVal ruta As String)
+    ' load has ended: the compare button is enabled, or hasta holds.
+    Public Sub Cargar(ByVal ruta As String, Optional ByVal hasta As Func(Of Boolean) = Nothing)
         Forms.MainForm.Show()
         AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
         Forms.MainForm.LoadCertButton.PerformClick()
+        Esperar(If(hasta, Function() Forms.MainForm.CompareButton.Enabled))
+    End Sub
+
+    ' Obtener resumen de un archivo with this file, until the comparison has ended.
+    Public Sub Comparar(ByVal ruta As String)
+        AlAbrirse(Sub(dialogo) Elegir(dialogo, ruta))
+        Forms.MainForm.CompareButton.PerformClick()
         Esperar(Function() Forms.MainForm.CompareButton.Enabled)
     End Sub
 
