@@ -24,8 +24,9 @@ Public Class VerificadorCertificados
 
             Dim certificadoX509 As Org.BouncyCastle.X509.X509Certificate
 
-            ' Siginfo, certificado and cadena are ByRef, so the caller receives the values from
-            ' the last signer only.
+            ' Siginfo and certificado are ByRef, so the caller receives those of the last signer;
+            ' cadena gathers the text of every signer.
+            cadena = "{\rtf1\ansi "
             For Each Siginfo In infoFirmas.GetSigners
                 coleccionCertificadosFirmantes = grupoCertificados.GetMatches(Siginfo.SignerID)
                 ' Both branches take the first match. With no match, certificado keeps its
@@ -49,8 +50,6 @@ Public Class VerificadorCertificados
                     End If
                 Next
 
-                ' cadena is reset here, so text from earlier signers is discarded.
-                cadena = "{\rtf1\ansi "
                 Try
                     ' If there is no CN, the first value of the name is used. If that also fails,
                     ' the line is left out.
@@ -106,8 +105,9 @@ Public Class VerificadorCertificados
                 If x509chain.ChainStatus.Length > 0 Then
                     Dim i As Integer
                     Dim errores As String
-                    ' Each status overwrites gradoBondad, so the last entry decides the rating.
-                    ' For example, Revoked followed by OfflineRevocation ends as Incierto.
+                    ' colorpropio goes from best to worst, and Math.Max keeps the worst rating of
+                    ' every status and signer. For example, Revoked followed by OfflineRevocation
+                    ' stays Invalido.
                     For i = 0 To x509chain.ChainStatus.Length - 1
                         errores = x509chain.ChainStatus(i).Status.ToString
                         ' Statuses are matched by enum name.
@@ -115,41 +115,41 @@ Public Class VerificadorCertificados
                             Case "NotTimeValid"
                                 cadena = cadena & x509chain.ChainStatus(i).StatusInformation
                                 cadena = cadena & "\par" & Environment.NewLine
-                                gradoBondad = MainForm.colorpropio.Problemas_Tiempo
+                                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Problemas_Tiempo)
                             Case "NotSignatureValid"
                                 cadena = cadena & x509chain.ChainStatus(i).StatusInformation
                                 cadena = cadena & "\par" & Environment.NewLine
-                                gradoBondad = MainForm.colorpropio.Invalido
+                                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Invalido)
                             Case "UntrustedRoot"
                                 cadena = cadena & x509chain.ChainStatus(i).StatusInformation
                                 cadena = cadena & "\par" & Environment.NewLine
-                                gradoBondad = MainForm.colorpropio.Incierto
+                                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Incierto)
                             Case "PartialChain"
-                                cadena = cadena & "No se ha podido construir la cadena de certificación. \para" & Environment.NewLine & " Probablemente no tenga instalado el certificado raiz o algún certificado intermedio."
+                                cadena = cadena & "No se ha podido construir la cadena de certificación. \par" & Environment.NewLine & " Probablemente no tenga instalado el certificado raiz o algún certificado intermedio."
                                 cadena = cadena & "\par" & Environment.NewLine
-                                gradoBondad = MainForm.colorpropio.Incierto
+                                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Incierto)
                             Case "OfflineRevocation"
                                 cadena = cadena & "No se ha podido conectar con servidor de revocación del certificado"
                                 cadena = cadena & "\par" & Environment.NewLine
-                                gradoBondad = MainForm.colorpropio.Incierto
+                                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Incierto)
                             Case "Revoked"
                                 cadena = cadena & x509chain.ChainStatus(i).StatusInformation
                                 cadena = cadena & "\par" & Environment.NewLine
-                                gradoBondad = MainForm.colorpropio.Invalido
+                                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Invalido)
                             Case "RevocationStatusUnknown"
                                 cadena = cadena & "No se conoce el estado de la revocación para el certificado firmante"
                                 cadena = cadena & "\par" & Environment.NewLine
-                                gradoBondad = MainForm.colorpropio.Incierto
+                                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Incierto)
                             Case Else
                                 cadena = cadena & x509chain.ChainStatus(i).StatusInformation
                                 cadena = cadena & "\par" & Environment.NewLine
-                                gradoBondad = MainForm.colorpropio.Invalido
+                                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Invalido)
                         End Select
                     Next
 
                 Else
                     cadena = cadena & "Certificado válido"
-                    gradoBondad = MainForm.colorpropio.Valido
+                    gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Valido)
                 End If
 
             Next
@@ -158,16 +158,16 @@ Public Class VerificadorCertificados
             ' call throws and the Catch below handles it.
             Dim usages() As Boolean = certificado.GetKeyUsage
             If Not usages Is Nothing Then
-                ' Bit 0 is digitalSignature. A missing bit or a missing extension overrides any
-                ' chain rating with Incierto.
+                ' Bit 0 is digitalSignature. A missing bit or a missing extension makes a better
+                ' chain rating Incierto.
                 If Not usages(0) Then 'Si no tiene firma digital
                     cadena = cadena & "{Entre los propósitos del certificado firmante no se encuentra la firma de documentos}"
-                    gradoBondad = MainForm.colorpropio.Incierto
+                    gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Incierto)
                     Exit Sub
                 End If
             Else
                 cadena = cadena & "{El certificado firmante no tiene propósitos especificados}"
-                gradoBondad = MainForm.colorpropio.Incierto
+                gradoBondad = Math.Max(gradoBondad, MainForm.colorpropio.Incierto)
                 Exit Sub
             End If
 

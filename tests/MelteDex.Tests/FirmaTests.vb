@@ -67,6 +67,18 @@ Public Class FirmaTests
     End Sub
 
     <Test()>
+    Public Sub CargarFirma_LaPeorCadenaDaElGradoYSeMuestranTodosLosFirmantes()
+        Dim malFirmado As Org.BouncyCastle.X509.X509Certificate = Certificado("Mal Firmado", ClavesFirmante, Intermedia, ClavesRaiz, False, False)
+        Cargar(Archivo("malfirmado.p7s", FirmarCon(False, Nothing, Tuple.Create(ClavesFirmante.Private, malFirmado))))
+        Assert.AreEqual(Color.DarkRed, Forms.MainForm.MainBox.BackColor)
+
+        Cargar(Archivo("dosfirmantes.p7s", FirmarCon(False, Nothing, Tuple.Create(ClavesFirmante.Private, malFirmado), Tuple.Create(ClavesFirmante.Private, Firmante))))
+        StringAssert.Contains("Firmado por: Mal Firmado", Forms.MainForm.MainBox.Text)
+        StringAssert.Contains("Firmado por: Firmante MelteDex", Forms.MainForm.MainBox.Text)
+        Assert.AreEqual(Color.DarkRed, Forms.MainForm.MainBox.BackColor)
+    End Sub
+
+    <Test()>
     Public Sub CargarFirma_LaIntermediaDeLaFirmaCompletaLaCadena()
         Dim confianza As New X509Store(StoreName.Root, StoreLocation.CurrentUser)
         confianza.Open(OpenFlags.ReadWrite)
