@@ -31,6 +31,7 @@ Public Class Dialog1
                 Me.Close()
             Catch ex As Exception
                 MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
+                CerrarAplicacion()
             End Try
         Else
             Dim texto As String = Nothing
@@ -52,6 +53,7 @@ Public Class Dialog1
                         Me.Close()
                     Catch ex As Exception
                         MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
+                        CerrarAplicacion()
                     End Try
             End Select
 
@@ -68,6 +70,7 @@ Public Class Dialog1
             Me.Close()
         Catch ex As Exception
             MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
+            CerrarAplicacion()
         End Try
     End Sub
 

@@ -23,13 +23,13 @@ Public NotInheritable Class PantallaBienvenida
         variable = False
         If Dialog.Enabled = True Then
             Dialog.ShowDialog()
-        Else
-            Try
-                MainForm.Show()
-            Catch ex As Exception
-                MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
-            End Try
         End If
+        Try
+            MainForm.Show()
+        Catch ex As Exception
+            MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
+            CerrarAplicacion()
+        End Try
     End Sub
 #End Region
 
@@ -45,6 +45,7 @@ Public NotInheritable Class PantallaBienvenida
                 MainForm.Show()
             Catch ex As Exception
                 MsgBox("Ha ocurrido un error imprevisto. Cerrando la aplicacion", MsgBoxStyle.Exclamation, "Error imprevisto")
+                CerrarAplicacion()
             End Try
         End If
     End Sub

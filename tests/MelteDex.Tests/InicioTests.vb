@@ -57,6 +57,18 @@ Public Class InicioTests
     End Sub
 
     <Test()>
+    Public Sub Bienvenida_UnClicYElDialogoCerradoDejanLaVentanaPrincipal()
+        MySettings.Default.VerExplicacion = True
+        Forms.MainForm.Hide()
+        Forms.PantallaBienvenida = Nothing
+        Forms.PantallaBienvenida.Show()
+        AlAbrirse(Sub(dialogo) dialogo.Close())
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.PantallaBienvenida.VerificadorMelteDex, {EventArgs.Empty})
+        Esperar(Function() Forms.MainForm.Visible)
+        Forms.MainForm.Hide()
+    End Sub
+
+    <Test()>
     Public Sub SinBienvenida_LaVentanaMostradaEsLaQueRecibeLosResultados()
         MySettings.Default.VerExplicacion = False
         Forms.MainForm.Hide()
