@@ -186,6 +186,7 @@ Public Class MainForm
                     textLine = streamFirmas.ReadLine
                     If textLine Is Nothing Then
                         salir = True
+                        streamFirmas.Close()
                     End If
                     ' A BEGIN line starts a new buffer, so text collected after an earlier BEGIN
                     ' is discarded. Only an END seen after a BEGIN stops the loop.
@@ -201,6 +202,7 @@ Public Class MainForm
                         salida.AppendLine()
                     End If
                 Loop While Not salir
+                streamFirmas.Close()
                 If PKCS7DirState = True Then
                     Dim cadenaTrabajo As String = salida.ToString
                     de64DirPKCS7 = Convert.FromBase64String(cadenaTrabajo)
@@ -363,6 +365,7 @@ Public Class MainForm
                 oldPerCent = percent
             End If
         Loop While read <> 0
+        fileId.Close()
 
         digest.DoFinal(output, 0)
 
@@ -372,6 +375,8 @@ Public Class MainForm
 
     Private Sub showDigest(ByVal O As Object)
         'A partir del resumen del archivo
+        ' Nothing means doDigest failed, so there is nothing to compare.
+        If O Is Nothing Then CompareButton.Enabled = True : Me.UseWaitCursor = False : Exit Sub
 
         Dim cadena As String = ToHex(output)
 

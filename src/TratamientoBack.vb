@@ -30,25 +30,26 @@ Public Class TratamientoBack
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        ' If Inicio throws, Result keeps its previous value, and Retorna still runs with it.
+        ' If Inicio throws, RunWorkerCompleted receives the error in e.Error.
         Result = Inicio.Invoke(Param)
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+        ' If Inicio failed, the user is told and Retorna receives Nothing.
+        If e.Error IsNot Nothing Then MsgBox("Ha ocurrido un error imprevisto", MsgBoxStyle.Exclamation, "Error imprevisto") : Result = Nothing
         Retorna.Invoke(Result)
     End Sub
 
     Private Sub BackgroundWorker1_ProcessChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
-        comunicacion.Invoke(Pass)
+        comunicacion.Invoke(e.UserState)
     End Sub
 
     ''' <summary>
-    ''' Pass and comunicacion are single fields, so a later Report overwrites them before an earlier
-    ''' ProgressChanged runs.
+    ''' Each Report hands its value on with its own ProgressChanged, so a later Report loses none.
     ''' </summary>
     Public Sub Report(ByVal funcion As Comunica, ByVal O As Object)
         Pass = O
         comunicacion = funcion
-        BackgroundWorker1.ReportProgress(0)
+        BackgroundWorker1.ReportProgress(0, O)
     End Sub
 End Class
