@@ -20,6 +20,7 @@ Namespace Global.Org.BouncyCastle.Cms
         Public Function GetEncryptionAlgName(ByVal encryptionAlgOid As String) As String
             Select Case encryptionAlgOid
                 Case "1.2.840.113549.1.1.1" : Return "RSA"
+                Case "1.2.840.113549.1.1.10" : Return "RSAandMGF1"
                 Case "1.2.840.10040.4.1" : Return "DSA"
                 Case "1.2.840.10045.2.1" : Return "ECDSA"
             End Select
