@@ -15,7 +15,6 @@ Public Class TratamientoBack
     Private comunicacion As Comunica
 
     Private Param As Object
-    Private Pass As Object
 
     Public Sub New(ByVal i As InicioTratamiento, ByVal r As RetornaTratamiento, ByVal p As Object)
         BackgroundWorker1.WorkerReportsProgress = True
@@ -48,7 +47,6 @@ Public Class TratamientoBack
     ''' Each Report hands its value on with its own ProgressChanged, so a later Report loses none.
     ''' </summary>
     Public Sub Report(ByVal funcion As Comunica, ByVal O As Object)
-        Pass = O
         comunicacion = funcion
         BackgroundWorker1.ReportProgress(0, O)
     End Sub
