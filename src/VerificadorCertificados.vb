@@ -53,19 +53,19 @@ Public Class VerificadorCertificados
                 Try
                     ' If there is no CN, the first value of the name is used. If that also fails,
                     ' the line is left out.
-                    cadena = cadena & "{\b Firmado por: }" & certificado.SubjectDN.GetValues(X509Name.CN).Item(0) & "\par" & Environment.NewLine
+                    cadena = cadena & "{\b Firmado por: }" & certificado.SubjectDN.GetValueList(X509Name.CN).Item(0) & "\par" & Environment.NewLine
                 Catch ex As Exception
                     Try
-                        cadena = cadena & "{\b Firmado por: }" & certificado.SubjectDN.GetValues.Item(0) & "\par" & Environment.NewLine
+                        cadena = cadena & "{\b Firmado por: }" & certificado.SubjectDN.GetValueList.Item(0) & "\par" & Environment.NewLine
                     Catch
                     End Try
                 End Try
 
                 Try
-                    cadena = cadena & "{\b Avalado por: }" & certificado.IssuerDN.GetValues(X509Name.CN).Item(0) & "\par" & Environment.NewLine
+                    cadena = cadena & "{\b Avalado por: }" & certificado.IssuerDN.GetValueList(X509Name.CN).Item(0) & "\par" & Environment.NewLine
                 Catch ex As Exception
                     Try
-                        cadena = cadena & "{\b Avalado por: }" & certificado.IssuerDN.GetValues.Item(0) & "\par" & Environment.NewLine
+                        cadena = cadena & "{\b Avalado por: }" & certificado.IssuerDN.GetValueList.Item(0) & "\par" & Environment.NewLine
                     Catch
                     End Try
                 End Try

@@ -1,7 +1,7 @@
-' Stand-in for the parts of BouncyCastle that the served BouncyCastle 1.8.1 keeps Friend or names
-' otherwise: CmsSignedHelper (Friend there), SignerInformation.DerDecode (Private there) and
-' X509Name.GetValues (GetValueList there). Only the members this program calls; the work is handed
-' on to BouncyCastle's public DigestUtilities, SignerUtilities, DigestInfo and GetValueList.
+' Stand-in for the parts of BouncyCastle that the served BouncyCastle 1.8.1 keeps to itself:
+' CmsSignedHelper (Friend there) and SignerInformation.DerDecode (Private there). Only the members
+' this program calls; the work is handed on to BouncyCastle's public DigestUtilities,
+' SignerUtilities and DigestInfo.
 Imports System.Runtime.CompilerServices
 Imports Org.BouncyCastle.Asn1
 Imports Org.BouncyCastle.Security
@@ -43,24 +43,6 @@ Namespace Global.Org.BouncyCastle.Cms
         <Extension()>
         Public Function DerDecode(ByVal signer As SignerInformation, ByVal encoding As Byte()) As Asn1.X509.DigestInfo
             Return Asn1.X509.DigestInfo.GetInstance(Asn1Object.FromByteArray(encoding))
-        End Function
-
-    End Module
-
-End Namespace
-
-Namespace Global.Org.BouncyCastle.Asn1.X509
-
-    Public Module X509NameExtensions
-
-        <Extension()>
-        Public Function GetValues(ByVal name As X509Name) As IList
-            Return name.GetValueList()
-        End Function
-
-        <Extension()>
-        Public Function GetValues(ByVal name As X509Name, ByVal oid As DerObjectIdentifier) As IList
-            Return name.GetValueList(oid)
         End Function
 
     End Module
