@@ -54,7 +54,7 @@ Public Class Seguridad
                 End If
             Catch e As Exception
                 Try
-                    Dim att As Asn1.Cms.Attribute = Siginfo.SignedAttributes(New Asn1.DerObjectIdentifier("1.2.840.113549.1.9.4"))
+                    Dim att As Asn1.Cms.Attribute = Siginfo.SignedAttributes(Asn1.Pkcs.PkcsObjectIdentifiers.Pkcs9AtMessageDigest)
                     Dim attValue As Asn1.Asn1Object = att.AttrValues(0).ToAsn1Object()
                     Dim hashValue() As Byte = CType(attValue, Asn1.Asn1OctetString).GetOctets()
                     hash = hashValue
@@ -134,7 +134,7 @@ Public Class Seguridad
 
             Dim signingTime As Org.BouncyCastle.Asn1.Cms.Attribute
 
-            Dim L_attr As Asn1.Asn1EncodableVector = Siginfo.UnsignedAttributes.GetAll(New Asn1.DerObjectIdentifier("1.2.840.113549.1.9.16.2.14"))
+            Dim L_attr As Asn1.Asn1EncodableVector = Siginfo.UnsignedAttributes.GetAll(Asn1.Pkcs.PkcsObjectIdentifiers.IdAASignatureTimeStampToken)
             For Each obj As Asn1.Asn1Encodable In L_attr
                 'crear attr
                 Dim attr As Asn1.Cms.Attribute = Asn1.Cms.Attribute.GetInstance(L_attr(0).ToAsn1Object)

@@ -19,10 +19,10 @@ Namespace Global.Org.BouncyCastle.Cms
         ' Key OIDs name the algorithm; signature OIDs ("SHA-256withRSA") give the part after "with".
         Public Function GetEncryptionAlgName(ByVal encryptionAlgOid As String) As String
             Select Case encryptionAlgOid
-                Case "1.2.840.113549.1.1.1" : Return "RSA"
-                Case "1.2.840.113549.1.1.10" : Return "RSAandMGF1"
-                Case "1.2.840.10040.4.1" : Return "DSA"
-                Case "1.2.840.10045.2.1" : Return "ECDSA"
+                Case Asn1.Pkcs.PkcsObjectIdentifiers.RsaEncryption.Id : Return "RSA"
+                Case Asn1.Pkcs.PkcsObjectIdentifiers.IdRsassaPss.Id : Return "RSAandMGF1"
+                Case Asn1.X9.X9ObjectIdentifiers.IdDsa.Id : Return "DSA"
+                Case Asn1.X9.X9ObjectIdentifiers.IdECPublicKey.Id : Return "ECDSA"
             End Select
             Dim name As String = SignerUtilities.GetEncodingName(New DerObjectIdentifier(encryptionAlgOid))
             Return If(name Is Nothing, encryptionAlgOid, name.Substring(name.IndexOf("with") + 4))
