@@ -44,7 +44,7 @@ Public Class Seguridad
     Public Function comprobacionesExtra(ByRef Siginfo As SignerInformation, ByRef certificado As X509Certificate, ByRef hash() As Byte, _
                                          ByRef digestName As String, ByRef signatureName As String) As MainForm.resultado
         Try
-            Dim noHashAttribute As Boolean = False
+            Dim hashFromAttributes As Boolean = False
 
             Try
                 Dim publicKey As Org.BouncyCastle.Crypto.AsymmetricKeyParameter = certificado.GetPublicKey()
@@ -56,24 +56,21 @@ Public Class Seguridad
                 Try
                     Dim att As Asn1.Cms.Attribute = Siginfo.SignedAttributes(Asn1.Pkcs.PkcsObjectIdentifiers.Pkcs9AtMessageDigest)
                     Dim attValue As Asn1.Asn1Object = att.AttrValues(0).ToAsn1Object()
-                    Dim hashValue() As Byte = CType(attValue, Asn1.Asn1OctetString).GetOctets()
-                    hash = hashValue
-                    noHashAttribute = True
+                    hash = CType(attValue, Asn1.Asn1OctetString).GetOctets()
+                    hashFromAttributes = True
                 Catch es As Exception
                     Return MainForm.resultado.Fallo
                 End Try
             End Try
 
             Dim cmsSignedHelper As CmsSignedHelper = New CmsSignedHelper() 'Clase de BouncyCastle
-            Dim digestName2 As String = cmsSignedHelper.GetDigestAlgName(Siginfo.DigestAlgOid) 'Obtenemos el nombre del algoritmo hash
-            digestName = digestName2
+            digestName = cmsSignedHelper.GetDigestAlgName(Siginfo.DigestAlgOid) 'Obtenemos el nombre del algoritmo hash
             Dim encryptionName As String = cmsSignedHelper.GetEncryptionAlgName(Siginfo.EncryptionAlgOid)
             ' Se obtiene el nombre de la clase que permite validar firmas
             ' Se crea una instancia de dicha clase
-            Dim signatureName2 As String = digestName2 & "with" & encryptionName
-            signatureName = signatureName2
+            signatureName = digestName & "with" & encryptionName
             Dim sig As Org.BouncyCastle.Crypto.ISigner
-            sig = cmsSignedHelper.GetSignatureInstance(CType(signatureName2, String))
+            sig = cmsSignedHelper.GetSignatureInstance(signatureName)
 
             Try
                 ' Se inicializa la instancia con el certificado del firmante
@@ -86,11 +83,9 @@ Public Class Seguridad
             ' El resultado ("type of key") identifica el certificado como
             '	 DSA  
             '    RSA.  
-            Dim encriptationtype As String = cmsSignedHelper.GetEncryptionAlgName(Siginfo.EncryptionAlgOid)
+            If hashFromAttributes = False Then
 
-            If noHashAttribute = False Then
-
-                If encriptationtype.Equals("RSA") Then
+                If encryptionName.Equals("RSA") Then
                     Dim cipher As Org.BouncyCastle.Crypto.IBufferedCipher = Org.BouncyCastle.Security.CipherUtilities.GetCipher("RSA//PKCS1Padding")
                     Dim outBuf As Byte()
                     Try
@@ -107,7 +102,7 @@ Public Class Seguridad
                         Return MainForm.resultado.Fallo
                     End Try
 
-                ElseIf encriptationtype.Equals("DSA") Then
+                ElseIf encryptionName.Equals("DSA") Then
                     Return MainForm.resultado.DSA
 
                 Else
@@ -119,8 +114,8 @@ Public Class Seguridad
             Dim atributosFirmados() As Byte = Siginfo.GetEncodedSignedAttributes()
             sig.BlockUpdate(atributosFirmados, 0, atributosFirmados.Length)
             If Not sig.VerifySignature(Siginfo.GetSignature()) Then Return MainForm.resultado.Fallo
-            If encriptationtype.Equals("RSA") Then Return MainForm.resultado.RSA
-            If encriptationtype.Equals("DSA") Then Return MainForm.resultado.DSA
+            If encryptionName.Equals("RSA") Then Return MainForm.resultado.RSA
+            If encryptionName.Equals("DSA") Then Return MainForm.resultado.DSA
             Return MainForm.resultado.Otros
         Catch e As Exception
             MsgBox("Error imprevisto en las comprobaciones extra", MsgBoxStyle.Information, "Error imprevisto")
@@ -129,25 +124,20 @@ Public Class Seguridad
     End Function
 
     Public Function checkingTimeStamp(ByVal Siginfo As SignerInformation, ByRef instanciaV As VerificadorCertificados, ByRef gradoBondad As MainForm.colorpropio, ByRef cadena As String) As Boolean
-        Dim check_tstamp As Boolean = False
         Try
 
-            Dim signingTime As Org.BouncyCastle.Asn1.Cms.Attribute
+            Dim signingCertAttr As Org.BouncyCastle.Asn1.Cms.Attribute
 
             Dim L_attr As Asn1.Asn1EncodableVector = Siginfo.UnsignedAttributes.GetAll(Asn1.Pkcs.PkcsObjectIdentifiers.IdAASignatureTimeStampToken)
             For Each obj As Asn1.Asn1Encodable In L_attr
                 'crear attr
-                Dim attr As Asn1.Cms.Attribute = Asn1.Cms.Attribute.GetInstance(L_attr(0).ToAsn1Object)
-                'extraer campo que contiene el const y convertilo en vector
-                Dim attrvector As New Asn1.Asn1EncodableVector(attr.AttrValues)
-                'convertir el campo en encodable
-                Dim encoded() As Byte = CType(attr.AttrValues, Asn1.Asn1Encodable).GetEncoded
+                Dim attr As Asn1.Cms.Attribute = Asn1.Cms.Attribute.GetInstance(obj.ToAsn1Object)
                 'extraer el desplazamiento del set/sequence
                 Dim [set] As Asn1.DerSet = DirectCast(attr.AttrValues, Asn1.DerSet)
                 'extraer el set
                 Dim setencapsulado As New Asn1.DerSequence(New Asn1.Cmp.PkiStatusInfo(0), [set](0))
 
-                encoded = setencapsulado.GetEncoded
+                Dim encoded() As Byte = setencapsulado.GetEncoded
 
                 Dim tsresp As Tsp.TimeStampResponse = New Tsp.TimeStampResponse(encoded)
 
@@ -159,8 +149,8 @@ Public Class Seguridad
 
                 ' obtenemos la info necesaria para elegir el certificado que va en la TS reply
                 If (tsarray.Count = 0) Then
-                    signingTime = tsresp.TimeStampToken.SignedAttributes(Asn1.Pkcs.PkcsObjectIdentifiers.IdAASigningCertificate)
-                    Dim signed_cert As Asn1.Ess.SigningCertificate = Asn1.Ess.SigningCertificate.GetInstance(signingTime.AttrValues(0))
+                    signingCertAttr = tsresp.TimeStampToken.SignedAttributes(Asn1.Pkcs.PkcsObjectIdentifiers.IdAASigningCertificate)
+                    Dim signed_cert As Asn1.Ess.SigningCertificate = Asn1.Ess.SigningCertificate.GetInstance(signingCertAttr.AttrValues(0))
                     Dim text As String = "{\rtf1\ansi "
                     text += "{\b La entidad de sello de tiempo no ha incluido certificado electrónico en el Sello de Tiempo. }"
                     text += "\par" + Environment.NewLine
@@ -174,7 +164,6 @@ Public Class Seguridad
                 End If
 
                 'creamos el certificado de tcertificado del tsa
-                Dim cert_tsa As New System.Security.Cryptography.X509Certificates.X509Certificate2
                 Dim certX As X509Certificate = DirectCast(tsarray(0), X509Certificate)
 
                 ' creamos la firma en estructura BC para validar la firma y los campos unsignedAttributes del tsr
@@ -192,7 +181,6 @@ Public Class Seguridad
                 Catch exception As Exception
                     My.Forms.MainForm.showTSCert.Enabled = False
                     My.Forms.MainForm.saveTSCert.Enabled = False
-                    check_tstamp = False
                     Return False
                 End Try
 
@@ -205,7 +193,6 @@ Public Class Seguridad
                     My.Forms.MainForm.TextBox1.BackColor = Color.FromArgb(200, 235, 200)
                     My.Forms.MainForm.showTSCert.Enabled = True
                     My.Forms.MainForm.saveTSCert.Enabled = True
-                    check_tstamp = True
 
                     Return True
 
@@ -215,7 +202,6 @@ Public Class Seguridad
                     My.Forms.MainForm.TextBox1.BackColor = Color.LightYellow
                     My.Forms.MainForm.showTSCert.Enabled = False
                     My.Forms.MainForm.saveTSCert.Enabled = False
-                    check_tstamp = False
 
                     Return False
                 End Try
