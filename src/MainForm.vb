@@ -25,7 +25,6 @@ Public Class MainForm
     Private Wait As WaitForm
     Private llamada As TratamientoBack
     Private stateTemp As Boolean 'Consede el estado de ejecución y le cede acceso a la clase timer
-    Private stateWait As Boolean 'Estado en que se muestra el formulario de WaitForm
     Private setin As New My.MySettings
 
 
@@ -130,7 +129,7 @@ Public Class MainForm
         Dim bytesRead As Integer
         Try
             While buffSize > 0
-                bytesRead = CType(fileId.Read(PKCS7Data, totalBytesRead, buffSize), Integer)
+                bytesRead = fileBuff.Read(PKCS7Data, totalBytesRead, buffSize)
                 ' A read of zero bytes means the stream ended early. The loop stops with whatever
                 ' was read.
                 If bytesRead = 0 Then Exit While
@@ -138,21 +137,19 @@ Public Class MainForm
                 buffSize -= bytesRead
             End While
 
-            fileId.Close()
+            fileBuff.Close()
         Catch ex As Exception
             MsgBox("Ha ocurrido un error al leer los datos firmados", MsgBoxStyle.Exclamation, "Error imprevisto")
             End
         End Try
 
         Dim convString As String
-        Dim convUTF8 As Text.Encoding
 
         Try
             Me.UseWaitCursor = True
             ' Bytes outside ASCII decode as '?', which makes FromBase64String fail. Binary DER
             ' files therefore fall through to the armor scan and then to the raw bytes.
-            convUTF8 = System.Text.Encoding.ASCII
-            convString = convUTF8.GetString(PKCS7Data)
+            convString = System.Text.Encoding.ASCII.GetString(PKCS7Data)
         Catch ex As Exception
             MsgBox("Problemas al intentar leer el archivo de firma indicado. Puede ser debido al gran tamaño", MsgBoxStyle.Information, "Error imprevisto")
             Me.UseWaitCursor = False
@@ -232,21 +229,21 @@ Public Class MainForm
     End Function
 
     Private Sub manejoPKCS7Data(ByVal O As Object)
-        Dim solArray As colorpropio 'Devuelve el color como parámetro por referencia
+        Dim gradoBondad As colorpropio 'Devuelve el color como parámetro por referencia
         Try
             'Subrutina ejecutada como segundo parámetro tras la función asíncrona "leerPKCS7Data"
             Dim Resp As Boolean
             Dim obtSignerDatosFirma As SignerInformation = Nothing
             Dim MostrarFirma As String = Nothing
             Dim X509_derechos As Org.BouncyCastle.X509.X509Certificate = Nothing 'Para verificar derechos de autor contenidos en el certificado
-            Resp = instanciaSegura.procedimientoVerificacion(O, instanciaVerificacion, obtSignerDatosFirma, X509_derechos, solArray, MostrarFirma)
+            Resp = instanciaSegura.procedimientoVerificacion(O, instanciaVerificacion, obtSignerDatosFirma, X509_derechos, gradoBondad, MostrarFirma)
 
             If Resp Then
                 'Mostrar firma en MainBox
                 MainBox.Clear()
                 ' Problemas_Tipo2 has no case, so for that value the box keeps the grey set when
                 ' the file was loaded.
-                Select Case solArray
+                Select Case gradoBondad
                     Case colorpropio.Valido
                         MainBox.BackColor = Color.FromArgb(200, 235, 200)
                     Case colorpropio.Problemas_Tiempo
@@ -294,8 +291,8 @@ Public Class MainForm
 
             Dim TipoResultado As resultado
             Dim hash() As Byte = Nothing
-            Dim SignatureAlgoritm As String = Nothing
-            TipoResultado = instanciaSegura.comprobacionesExtra(obtSignerDatosFirma, X509_derechos, hash, digestName, SignatureAlgoritm)
+            Dim SignatureAlgorithm As String = Nothing
+            TipoResultado = instanciaSegura.comprobacionesExtra(obtSignerDatosFirma, X509_derechos, hash, digestName, SignatureAlgorithm)
             ' On Fallo the method exits before CompareButton is enabled, so no file can be
             ' compared against this signature.
             If TipoResultado <> resultado.Fallo Then
@@ -303,7 +300,7 @@ Public Class MainForm
             Else
                 Exit Sub
             End If
-            SignatureAlgBox.Text = SignatureAlgoritm
+            SignatureAlgBox.Text = SignatureAlgorithm
 
             Select Case TipoResultado
                 Case resultado.RSA
@@ -339,18 +336,17 @@ Public Class MainForm
         ' output is a field because showDigest reads it after the background work ends.
         ReDim output(digest.GetDigestSize - 1)
         Dim read As Long
-        Dim length As Long = CType(fileId.Length, Long)
+        Dim length As Long = fileId.Length
         Dim total As Long = 0
         Dim oldPerCent As Integer = 0
         Dim percent As Integer
         ' An empty file would otherwise divide by zero in the percentage.
         If length = 0 Then length = 1
-        Dim MAX_LIMIQUAT As Long = 10000000
         ReDim data(65535)
         digest.Reset()
 
         Do
-            read = CType(fileId.Read(data, 0, data.Length), Long)
+            read = fileId.Read(data, 0, data.Length)
             If read > 0 Then
                 total += read
                 digest.BlockUpdate(data, 0, CInt(read))
@@ -361,7 +357,7 @@ Public Class MainForm
             ' Progress is reported only when the percentage rises, so the UI receives at most
             ' about one call per percent, not one per 64 KiB chunk.
             If oldPerCent < percent Then 'Para evitar retraso innecesario
-                llamada.Report(AddressOf comunicacion, CObj(percent))
+                llamada.Report(AddressOf comunicacion, percent)
                 oldPerCent = percent
             End If
         Loop While read <> 0
@@ -404,7 +400,6 @@ Public Class MainForm
 
 
     Dim valor As Long
-    Dim valor1 As Long
     Dim archComp As OpenFileDialog
     Dim rutaFirma As String
 
@@ -420,7 +415,6 @@ Public Class MainForm
         Wait.FormBorderStyle = FormBorderStyle.FixedDialog
         ' stateTemp is reset here so comunicacion restarts the one-second delay for this run.
         stateTemp = False
-        stateWait = False
         ' Kept so showDigest can name the compared file in its message.
         archComp = ARCHIVO
         archivo_strm = ARCHIVO.OpenFile
@@ -493,11 +487,11 @@ Public Class MainForm
         AboutBox.ShowDialog()
     End Sub
 
-    Private Sub Form1_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub MainForm_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         CerrarAplicacion()
     End Sub
 
-    Private Sub SalirToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click, SalirToolStripMenuItem4.Click
+    Private Sub SalirToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripMenuItem.Click, SalirToolStripMenuItem4.Click
         CerrarAplicacion()
     End Sub
 
