@@ -7,9 +7,9 @@ Public NotInheritable Class PantallaBienvenida
         My.Forms.MainForm
     Dim Dialog As Global.MelteDex.Dialog1 = _
         New Global.MelteDex.Dialog1()
-    Dim variable As Boolean = True
+    Dim pendiente As Boolean = True
 #Region "Carga Formulario"
-    Private Sub SplashScreen1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PantallaBienvenida_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MainForm.directorioAyuda.Text = Application.StartupPath
         Timer1.Interval = 3000
         Timer1.Start()
@@ -18,9 +18,9 @@ Public NotInheritable Class PantallaBienvenida
 
 #Region "Funciones Ratón"
     ' Si el usuario presiona el boton izquierdo del mouse o hace click sobre la imagen...
-    Private Sub ApplicationTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerificadorMelteDex.Click
+    Private Sub VerificadorMelteDex_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerificadorMelteDex.Click
         Me.Visible = False
-        variable = False
+        pendiente = False
         If Dialog.Enabled = True Then
             Dialog.ShowDialog()
         End If
@@ -36,8 +36,8 @@ Public NotInheritable Class PantallaBienvenida
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Enabled = False
         Me.Visible = False
-        If variable = True Then
-            variable = False
+        If pendiente = True Then
+            pendiente = False
             If Dialog.Enabled = True Then
                 Dialog.ShowDialog()
             End If

@@ -39,7 +39,7 @@ Public Class TratamientoBack
         Retorna.Invoke(Result)
     End Sub
 
-    Private Sub BackgroundWorker1_ProcessChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
+    Private Sub BackgroundWorker1_ProgressChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles BackgroundWorker1.ProgressChanged
         comunicacion.Invoke(e.UserState)
     End Sub
 
