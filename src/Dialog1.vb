@@ -2,16 +2,15 @@ Public Class Dialog1
     Private setin As New My.MySettings
     ''' <summary>
     ''' Page counter: Load sets it to 1, and each Continuar click shows the next page and adds 1.
-    ''' The click made with i = 5 opens the main window instead.
+    ''' The click made with pagina = 5 opens the main window instead.
     ''' </summary>
-    Private i As Int16 = 0
-    Private path As System.Uri
+    Private pagina As Int16 = 0
 
     Private Sub Dialog1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Para cuando se abra el Dialog
         My.Forms.MainForm.directorioAyuda.Text = Application.StartupPath
-        i = 1
+        pagina = 1
         Dim texto As String = My.Resources.Resources.saludo
         WebBrowser1.DocumentText = texto
     End Sub
@@ -35,9 +34,9 @@ Public Class Dialog1
             End Try
         Else
             Dim texto As String = Nothing
-            Select Case i
+            Select Case pagina
                 Case 1
-                    texto = (My.Resources.Resources.saludo2)
+                    texto = My.Resources.Resources.saludo2
                 Case 2
                     texto = My.Resources.Resources.saludo3
                 Case 3
@@ -46,8 +45,8 @@ Public Class Dialog1
                     texto = My.Resources.Resources.saludo5
                 Case 5
                     Me.Visible = False
-                    ' With the increment below, i ends at 1 again.
-                    i = 0
+                    ' With the increment below, pagina ends at 1 again.
+                    pagina = 0
                     Try
                         My.Forms.MainForm.ShowDialog()
                         Me.Close()
@@ -58,7 +57,7 @@ Public Class Dialog1
             End Select
 
             WebBrowser1.DocumentText = texto
-            i = CShort(i + 1)
+            pagina = CShort(pagina + 1)
         End If
     End Sub
 
