@@ -14,7 +14,6 @@ Public Class VerificadorCertificados
     ''' the loop it checks key usage.
     ''' </summary>
     Public Sub VerificarCertificados(ByVal grupoCertificados As IX509Store, ByVal infoFirmas As SignerInformationStore, ByRef Siginfo As SignerInformation, ByRef certificado As Org.BouncyCastle.X509.X509Certificate, ByRef gradoBondad As MainForm.colorpropio, ByRef cadena As String, ByVal isTS As Boolean)
-        Dim certificadosIntermedios As ArrayList
         Dim x509chain As X509Chain = New X509Chain(False)
 
         Try
@@ -29,23 +28,18 @@ Public Class VerificadorCertificados
             cadena = "{\rtf1\ansi "
             For Each Siginfo In infoFirmas.GetSigners
                 coleccionCertificadosFirmantes = grupoCertificados.GetMatches(Siginfo.SignerID)
-                ' Both branches take the first match. With no match, certificado keeps its
-                ' previous value.
-                If coleccionCertificadosFirmantes.Count > 1 Then
-                    certificado = coleccionCertificadosFirmantes.Item(0)
-                ElseIf coleccionCertificadosFirmantes.Count = 1 Then
+                ' The first match is taken. With no match, certificado keeps its previous value.
+                If coleccionCertificadosFirmantes.Count > 0 Then
                     certificado = coleccionCertificadosFirmantes.Item(0)
                 End If
                 ' Passing Nothing returns every certificate in the store.
                 coleccionTodosCertificados = grupoCertificados.GetMatches(Nothing)
 
-                certificadosIntermedios = New ArrayList()
                 For i As Integer = 0 To coleccionTodosCertificados.Count - 1
                     certificadoX509 = coleccionTodosCertificados(i)
                     ' Subject and issuer names are compared as strings.
                     If certificadoX509.SubjectDN.ToString.Equals(certificado.SubjectDN.ToString) Then Continue For 'No considerar el firmante dentro de los certificados intermedios
                     If certificadoX509.SubjectDN.ToString.Equals(certificado.IssuerDN.ToString) Then
-                        certificadosIntermedios.Add((certificadoX509))
                         x509chain.ChainPolicy.ExtraStore.Add(New X509Certificate2(certificadoX509.GetEncoded))
                     End If
                 Next
