@@ -5,8 +5,8 @@ Imports Org.BouncyCastle.Crypto.Parameters
 Imports Org.BouncyCastle.Security
 Imports MelteDex.My
 
-' Jobs 5, 7, 9 and 11: load and verify a signature, compare a file with it, save the signer's
-' and the time-stamp authority's certificates.
+' Load and verify a signature, compare a file with it, save the signer's and the time-stamp
+' authority's certificates.
 Public Class FirmaTests
 
     <Test()>

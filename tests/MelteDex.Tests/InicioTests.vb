@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports MelteDex.My
 
-' Jobs 1 to 4 and 14: the start, the welcome pages, their setting and the quit.
+' The start, the welcome pages, their setting and the quit.
 Public Class InicioTests
 
     <Test()>

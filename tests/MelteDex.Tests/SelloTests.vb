@@ -1,6 +1,6 @@
 Imports MelteDex.My
 
-' Job 6: the RFC 3161 time stamp inside a signature.
+' The RFC 3161 time stamp inside a signature.
 Public Class SelloTests
 
     <Test()>

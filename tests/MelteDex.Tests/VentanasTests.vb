@@ -1,6 +1,6 @@
 Imports MelteDex.My
 
-' Jobs 8, 10, 12 and 13: the certificate windows, About and Help.
+' The certificate windows, About and Help.
 Public Class VentanasTests
 
     <Test()>
