@@ -79,8 +79,8 @@ Public Class MainForm
         ' This repaints the cleared state before the background read begins.
         Me.Refresh() 'Muestra todos los cambios antes de la llamada
         rutaFirma = ARCHIVO_PKCS7.FileName
-        Dim archCert As Stream = ARCHIVO_PKCS7.OpenFile
-        tratamiento = New TratamientoBack(AddressOf leerPKCS7Data, AddressOf manejoPKCS7Data, archCert)
+        Dim archFirma As Stream = ARCHIVO_PKCS7.OpenFile
+        tratamiento = New TratamientoBack(AddressOf leerPKCS7Data, AddressOf manejoPKCS7Data, archFirma)
         tratamiento.Start()
         Me.Refresh()
 
@@ -158,20 +158,20 @@ Public Class MainForm
 
         Me.UseWaitCursor = False
 
-        Dim DERstate As Boolean = False
+        Dim Base64State As Boolean = False
         Dim PKCS7DirState As Boolean = False
 
         Try
             De64 = Convert.FromBase64String(convString)
-            DERstate = True
+            Base64State = True
         Catch ex As Exception
-            DERstate = False
+            Base64State = False
         End Try
 
         ' Only reached when the whole file is not Base64. This scans the file again by its path,
         ' which is why rutaFirma must be set before the background read starts. Any exception here
         ' resets PKCS7DirState, so the raw bytes are returned instead.
-        If DERstate = False Then
+        If Base64State = False Then
             'Para poder también gestionar firmas en formato directorio(captamos con ".Status_OK")
             Try
                 Dim salida As New StringBuilder
@@ -201,8 +201,7 @@ Public Class MainForm
                 Loop While Not salir
                 streamFirmas.Close()
                 If PKCS7DirState = True Then
-                    Dim cadenaTrabajo As String = salida.ToString
-                    de64DirPKCS7 = Convert.FromBase64String(cadenaTrabajo)
+                    de64DirPKCS7 = Convert.FromBase64String(salida.ToString)
                 End If
 
             Catch ex As Exception
@@ -219,7 +218,7 @@ Public Class MainForm
         If PKCS7DirState = True Then 'Formato directorio, pasamos DER directamente
             Return de64DirPKCS7
 
-        ElseIf DERstate = True Then 'PEM haciendo conversión
+        ElseIf Base64State = True Then 'PEM haciendo conversión
             Return De64
         Else 'DER puro
             Return PKCS7Data
